@@ -1,0 +1,43 @@
+''' <summary>
+''' Adds border settings to the standard drop-down list. Each setter stores its value, then calls
+''' Refresh to repaint at once.
+''' </summary>
+Public Class ComboboxControl
+    Inherits System.Windows.Forms.ComboBox
+
+    ''' <summary>
+    ''' Until set, _ShowBorder is False and _BorderColor is Color.Empty.
+    ''' </summary>
+    Private _ShowBorder As Boolean
+    Private _BorderColor As Color
+
+    Public Property ShowBorder() As Boolean
+        Set(ByVal value As Boolean)
+            _ShowBorder = value
+            Refresh()
+        End Set
+        Get
+            Return _ShowBorder
+        End Get
+    End Property
+
+    Public Property BorderColor() As Color
+        Set(ByVal value As Color)
+            _BorderColor = value
+            Refresh()
+        End Set
+        Get
+            Return _BorderColor
+        End Get
+    End Property
+
+    <System.Security.Permissions.SecurityPermission(System.Security.Permissions.SecurityAction.LinkDemand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
+    Private Sub FromHdcHdc(ByVal e As PaintEventArgs)
+        Dim nativeHdc As IntPtr
+        nativeHdc = e.Graphics.GetHdc()
+        Dim g As Graphics = Graphics.FromHdc(nativeHdc)
+        g.DrawRectangle(New Pen(_BorderColor, 3), 0, 0, Width - 1, Height - 1)
+        e.Graphics.ReleaseHdc(nativeHdc)
+        g.Dispose()
+    End Sub
+End Class
