@@ -31,6 +31,16 @@ Public Class ComboboxControl
         End Get
     End Property
 
+    Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
+        MyBase.WndProc(m)
+        ' &HF is WM_PAINT: the border is drawn over the native paint while ShowBorder is on.
+        If m.Msg = &HF AndAlso _ShowBorder Then
+            Using g As Graphics = CreateGraphics()
+                FromHdcHdc(New PaintEventArgs(g, ClientRectangle))
+            End Using
+        End If
+    End Sub
+
     <System.Security.Permissions.SecurityPermission(System.Security.Permissions.SecurityAction.LinkDemand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
     Private Sub FromHdcHdc(ByVal e As PaintEventArgs)
         Dim nativeHdc As IntPtr

@@ -13,6 +13,12 @@ Public Class FormBasic
     Private _ShowCloseButton As Boolean
     Private _ShowCotrolPanel As Boolean
 
+    Public Sub New()
+        InitializeComponent()
+        ' Dragging the title, which fills the header, moves the form.
+        _Mover = New MoveFormWithoutBorder(lblFormTitle, Me)
+    End Sub
+
     Public Property BorderAutoSize() As Boolean
         Get
             Return _BorderAutoSize

@@ -24,6 +24,17 @@ Partial Friend Class MoveFormWithoutBorder
         BaseControlToMove = BaseControl
     End Sub
 
+    Private Sub Control_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HookedControl.MouseDown
+        If Disable Then Exit Sub            '直接终止
+
+        'move start
+        If e.Button() = MouseButtons.Left Then
+            MoveHook = True
+            OffsetLocation = e.Location
+        End If
+
+    End Sub
+
     Private Sub Control_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HookedControl.MouseMove
         ' Checked before MoveHook, so disabling also stops a drag already under way.
         If Disable Then Exit Sub            '直接终止
