@@ -42,7 +42,8 @@ Public Module UI
     End Function
 
     ''' <summary>
-    ''' Calls answer with the first shown form of the given name, once a modal loop runs.
+    ''' Calls answer with the first shown form of the given name once a modal loop runs. A dialog
+    ''' that answer leaves open is ended with Abort, so a failing test can't hang.
     ''' </summary>
     Public Sub OnDialog(ByVal name As String, ByVal answer As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
@@ -51,6 +52,7 @@ Public Module UI
                                    If f.Name = name AndAlso f.Visible Then
                                        t.Dispose()
                                        answer(f)
+                                       If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.Abort
                                        Exit For
                                    End If
                                Next
@@ -59,21 +61,35 @@ Public Module UI
     End Sub
 
     ''' <summary>
-    ''' The colour on screen at (x, y) of c, after pending paints have run.
+    ''' What the screen shows of c, after pending paints have run.
     ''' </summary>
-    Public Function ScreenPixel(ByVal c As Control, ByVal x As Integer, ByVal y As Integer) As Color
+    Public Function Capture(ByVal c As Control) As Bitmap
+        c.Refresh()
         Application.DoEvents()
-        Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
-            g.CopyFromScreen(c.PointToScreen(New Point(x, y)), Point.Empty, New Size(1, 1))
-            Return b.GetPixel(0, 0)
+        Dim b As New Bitmap(c.Width, c.Height)
+        Using g As Graphics = Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(Point.Empty), Point.Empty, c.Size)
         End Using
+        Return b
     End Function
 
-    Public Function Shown(Of T As Control)(ByVal c As T) As T
+    Public Function Shows(ByVal b As Bitmap, ByVal colour As Color, ByVal area As Rectangle) As Boolean
+        For x As Integer = area.Left To area.Right - 1
+            For y As Integer = area.Top To area.Bottom - 1
+                If b.GetPixel(x, y).ToArgb() = colour.ToArgb() Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' A shown form holding c.
+    ''' </summary>
+    Public Function Host(ByVal c As Control) As Form
         Dim f As New Form With {.ClientSize = New Size(400, 300)}
         f.Controls.Add(c)
         f.Show()
         Application.DoEvents()
-        Return c
+        Return f
     End Function
 End Module

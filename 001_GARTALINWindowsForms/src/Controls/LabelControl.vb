@@ -237,6 +237,9 @@ Namespace Controls
       ' Maximum size are pinned to that size so it cannot be resized by hand. Changing Width or
       ' Height raises Resize, which calls Draw again.
       If Me._AutoSize = True Then
+        ' The limits pinned by the last pass are lifted first, or they would hold the old size.
+        Me.MinimumSize = New Size(0, 0)
+        Me.MaximumSize = New Size(0, 0)
         Me.Width = CInt(newGraphics.MeasureString(Me._Text, Me.Font).Width + 4)
         Me.Height = CInt(newGraphics.MeasureString(Me._Text, Me.Font).Height + 4)
         Me.MaximumSize = Me.Size

@@ -454,7 +454,8 @@ Public Class TextBoxControl
     End Sub
     ''' <remarks>نمایش خطا</remarks>
     Private Sub ShowCustomError()
-        If Not _CustomError Then
+        ' The colour to restore is taken whenever the error colour is not showing.
+        If MyBase.BackColor <> Color.Khaki Then
             _BaseColor = MyBase.BackColor
         End If
         If _CustomError Then
