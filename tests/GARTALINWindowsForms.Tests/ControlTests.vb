@@ -35,12 +35,15 @@ Public Class ControlTests
         End Using
     End Sub
 
-    Private Shared Function CheckGroup() As GroupBoxControl
-        Return New GroupBoxControl With {.Size = New Size(200, 150), .CheckStyle = GroupBoxControl.CheckMode.CheckBox, .Text = "Options"}
+    Private Shared Function CheckGroup(Optional ByVal style As GroupBoxControl.CheckMode = GroupBoxControl.CheckMode.CheckBox) As GroupBoxControl
+        Return New GroupBoxControl With {.Size = New Size(200, 150), .CheckStyle = style, .Text = "Options"}
     End Function
 
-    <Fact> Public Sub ClickOnTheHeaderTogglesTheCheckButNotBelowIt()
-        Dim g = CheckGroup()
+    <Theory>
+    <InlineData(GroupBoxControl.CheckMode.CheckBox)>
+    <InlineData(GroupBoxControl.CheckMode.RadioBox)>
+    Public Sub ClickOnTheHeaderTogglesTheCheckButNotBelowIt(ByVal style As GroupBoxControl.CheckMode)
+        Dim g = CheckGroup(style)
         Using Host(g)
             Dim headerClicks As Integer = 0, checkChanges As Integer = 0
             AddHandler g.HeaderClicked, Sub(s, e) headerClicks += 1

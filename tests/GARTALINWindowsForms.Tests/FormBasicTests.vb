@@ -25,6 +25,23 @@ Public Class FormBasicTests
         End Using
     End Sub
 
+    <Fact> Public Sub RightToLeftPutsTheButtonsAtTheLeftAndTheIconAtTheRight()
+        Using f = Shown(New FormBasic With {.ShowCloseButton = True, .ShowHelpButton = True, .RightToLeft = RightToLeft.Yes})
+            Assert.Equal(New Point(2, 2), Find(f, "pnlControl").Location)
+            Assert.Equal(DockStyle.Left, Find(f, "btnClose").Dock)
+            Assert.Equal(DockStyle.Right, Find(f, "pbImage").Dock)
+        End Using
+    End Sub
+
+    <Fact> Public Sub HelpButtonRaisesHelpButtonClicked()
+        Using f = Shown(New FormBasic With {.ShowHelpButton = True})
+            Dim raised As Boolean = False
+            AddHandler f.HelpButtonClicked, Sub(s, e) raised = True
+            Click(Find(f, "btnHelp"))
+            Assert.True(raised)
+        End Using
+    End Sub
+
     <Fact> Public Sub CloseButtonReturnsCancel()
         Using f As New FormBasic With {.ShowCloseButton = True}
             OnDialog("FormBasic", Sub(d) Click(Find(d, "btnClose")))

@@ -1,21 +1,13 @@
 Public Class TextBoxControlTests
-    <Fact> Public Sub SideButtonClickRaisesBtn2Click()
-        Dim tb As New TextBoxControl With {.ShowButton = True}
+    <Fact> Public Sub SideButtonClicksRaiseBtn2ClickAndBtn3Click()
+        Dim tb As New TextBoxControl With {.ShowButton = True, .ShowButtonExtra = True}
         Using Host(tb)
-            Dim sender As Object = Nothing
-            AddHandler tb.btn2Click, Sub(s, e) sender = s
+            Dim senders As New List(Of Object)
+            AddHandler tb.btn2Click, Sub(s, e) senders.Add(s)
+            AddHandler tb.btn3Click, Sub(s, e) senders.Add(s)
             Click(tb.EventButton)
-            Assert.Same(tb.EventButton, sender)
-        End Using
-    End Sub
-
-    <Fact> Public Sub ExtraButtonClickRaisesBtn3Click()
-        Dim tb As New TextBoxControl With {.ShowButtonExtra = True}
-        Using Host(tb)
-            Dim raised As Boolean = False
-            AddHandler tb.btn3Click, Sub(s, e) raised = True
             Click(tb.ExtraButtons)
-            Assert.True(raised)
+            Assert.Equal(New Object() {tb.EventButton, tb.ExtraButtons}, senders)
         End Using
     End Sub
 
