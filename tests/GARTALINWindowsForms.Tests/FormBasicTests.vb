@@ -7,7 +7,7 @@ Public Class FormBasicTests
         Return f
     End Function
 
-    <Fact> Public Sub TitleFollowsTextAndButtonPanelIsSizedByTheButtonsShown()
+    <Fact> Public Sub TitleFollowsTextAndButtonPanelIsPlacedByTheButtonsShown()
         Using f = Shown(New FormBasic With {.ShowHelpButton = True, .ShowMinimizeButton = True, .ShowMaximizeButton = True, .ShowCloseButton = True})
             f.Text = "Report"
             Assert.Equal("Report", Find(f, "lblFormTitle").Text)
