@@ -46,8 +46,10 @@ Public Class ComboboxControl
         Dim nativeHdc As IntPtr
         nativeHdc = e.Graphics.GetHdc()
         Dim g As Graphics = Graphics.FromHdc(nativeHdc)
-        g.DrawRectangle(New Pen(_BorderColor, 3), 0, 0, Width - 1, Height - 1)
+        Dim p As New Pen(_BorderColor, 3)
+        g.DrawRectangle(p, 0, 0, Width - 1, Height - 1)
         e.Graphics.ReleaseHdc(nativeHdc)
+        p.Dispose()
         g.Dispose()
     End Sub
 End Class

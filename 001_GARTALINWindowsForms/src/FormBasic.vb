@@ -118,7 +118,7 @@ Public Class FormBasic
         End Set
     End Property
 
-    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(False)> _
     Public Property ShowHelpButton() As Boolean
         Get
             Return _ShowHelpButton
@@ -128,7 +128,7 @@ Public Class FormBasic
             OnControlVisiblityChanged()
         End Set
     End Property
-    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(False)> _
     Public Property ShowMinimizeButton() As Boolean
         Get
             Return _ShowMinimizeButton
@@ -138,7 +138,7 @@ Public Class FormBasic
             OnControlVisiblityChanged()
         End Set
     End Property
-    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(False)> _
     Public Property ShowMaximizeButton() As Boolean
         Get
             Return _ShowMaximizeButton
@@ -148,7 +148,7 @@ Public Class FormBasic
             OnControlVisiblityChanged()
         End Set
     End Property
-    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(False)> _
     Public Property ShowCloseButton() As Boolean
         Get
             Return _ShowCloseButton
@@ -158,7 +158,7 @@ Public Class FormBasic
             OnControlVisiblityChanged()
         End Set
     End Property
-    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.Category("Form Control"), System.ComponentModel.DefaultValue(False)> _
     Public Property ShowCotrolPanel() As Boolean
         Get
             Return _ShowCotrolPanel
@@ -207,7 +207,7 @@ Public Class FormBasic
             ' Fills the primary screen's working area instead of setting WindowState.
             ' _IsMaximized, not WindowState, records this state.
             Me.Size = Screen.PrimaryScreen.WorkingArea.Size
-            Me.Location = New Point(0, 0)
+            Me.Location = Screen.PrimaryScreen.WorkingArea.Location
             _Mover.DisableHook()
             _IsMaximized = True
         End If
@@ -388,7 +388,7 @@ Public Class FormBasic
     End Sub
 
     Private _Sizable As Boolean
-    <System.ComponentModel.DefaultValue(True)> Public Property Sizeable As Boolean
+    <System.ComponentModel.DefaultValue(False)> Public Property Sizeable As Boolean
         Get
             Return _Sizable
         End Get

@@ -100,6 +100,7 @@ Imports System.Drawing.Text
                     chk.Dispose()
                 Catch ex As Exception
                 End Try
+                chk = New Object
             ElseIf _CheckStyle = CheckMode.CheckBox Then
                 Try
                     chk.Dispose()
@@ -111,6 +112,7 @@ Imports System.Drawing.Text
                 chk = New CheckBox
                 chk.Text = ""
                 With CType(chk, CheckBox)
+                    .Checked = _Checked
                     AddHandler .CheckedChanged, AddressOf _Checking
                     .FlatStyle = FlatStyle.Flat
                     .AutoSize = True
@@ -130,6 +132,7 @@ Imports System.Drawing.Text
                 chk = New RadioButton
                 chk.Text = ""
                 With CType(chk, RadioButton)
+                    .Checked = _Checked
                     AddHandler .CheckedChanged, AddressOf _Checking
                     .FlatStyle = FlatStyle.Flat
                     .AutoSize = True
@@ -411,7 +414,7 @@ Imports System.Drawing.Text
             End Try
 
             Dim X As Integer = (_HeaderHeight - (g.MeasureString(_Text, _HeaderFont).Height)) / 2
-            Dim rect As New Rectangle(_BorderThickness + ChkWith + 3, _BorderThickness, Width - BorderThickness - 8, HeaderHeight - _BorderThickness)
+            Dim rect As New Rectangle(_BorderThickness + ChkWith + 3, _BorderThickness, Width - ChkWith - BorderThickness - 8, HeaderHeight - _BorderThickness)
             Dim stringFormat As New StringFormat
 
             g.TextRenderingHint = _TextRenderMode

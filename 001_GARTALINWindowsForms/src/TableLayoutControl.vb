@@ -102,8 +102,11 @@ Public Class TableLayoutControl
             Else
                 ' With borders off, the cell outline is drawn in BackColor instead, painting over
                 ' any border left from an earlier paint.
-                e.Graphics.DrawRectangle(New Pen(BackColor), New Rectangle(X, Y, Width, Height))
+                P.Dispose()
+                P = New Pen(BackColor)
+                e.Graphics.DrawRectangle(P, New Rectangle(X, Y, Width, Height))
             End If
+            P.Dispose()
         Catch ex As Exception
         End Try
 

@@ -19,6 +19,7 @@ Public Module mduDialogs
         ' as a Form has, and must also be a Control for the cast above.
         msgBox.RightToLeftLayout = Owner.RightToLeftLayout
         msgBox.ShowDialog()
+        msgBox.Dispose()
 
         ' Only an OK button is offered, so the result is always OK.
         Return DialogResult.OK
@@ -32,6 +33,7 @@ Public Module mduDialogs
         msgBox.RightToLeft = CType(Owner, Control).RightToLeft
         msgBox.RightToLeftLayout = Owner.RightToLeftLayout
         msgBox.ShowDialog()
+        msgBox.Dispose()
 
         Return DialogResult.OK
     End Function
@@ -49,7 +51,8 @@ Public Module mduDialogs
             msgBox.RightToLeftLayout = True
         End If
 
-        Return msgBox.ShowDialog()
+        ShowMessage = msgBox.ShowDialog()
+        msgBox.Dispose()
     End Function
 
     ''' <summary>
@@ -82,6 +85,7 @@ Public Module mduDialogs
             _Output = _Output
         End If
 
+        dlgEdit.Dispose()
         Return dlgEdit.DialogResult
     End Function
 

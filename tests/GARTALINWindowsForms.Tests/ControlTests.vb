@@ -28,10 +28,29 @@ Public Class ControlTests
                 measured = g.MeasureString("Hello world", l.Font)
             End Using
             Assert.Equal(New Size(CInt(measured.Width + 4), CInt(measured.Height + 4)), l.Size)
+            l.TextDirection = LabelControl.Direction.Vertical
+            Assert.Equal(New Size(CInt(measured.Height + 4), CInt(measured.Width + 4)), l.Size)
             l.AutoSized = False
             l.Size = New Size(200, 50)
             l.Text = "Hi"
             Assert.Equal(New Size(200, 50), l.Size)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData(ContentAlignment.TopCenter)>
+    <InlineData(ContentAlignment.BottomCenter)>
+    Public Sub LabelVerticalRightToLeftTextSitsAtTheNamedEndInsideTheControl(ByVal align As ContentAlignment)
+        Dim l As New LabelControl With {.AutoSized = False, .Size = New Size(60, 200), .ForeColor = Color.Red,
+            .Font = New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold), .TextDirection = LabelControl.Direction.Vertical,
+            .RightToLeft = RightToLeft.Yes, .TextAlign = align}
+        Using Host(l)
+            l.Text = "WWW"
+            Dim b = Capture(l)
+            Dim named As New Rectangle(0, If(align = ContentAlignment.TopCenter, 0, 100), 50, 100)
+            Assert.True(Shows(b, Color.Red, named))
+            Assert.False(Shows(b, Color.Red, New Rectangle(0, 100 - named.Y, 60, 100)))
+            Assert.False(Shows(b, Color.Red, New Rectangle(50, 0, 10, 200)))
         End Using
     End Sub
 
@@ -56,6 +75,17 @@ Public Class ControlTests
             Assert.True(g.Checked)
             Assert.Equal(1, headerClicks)
             Assert.Equal(1, checkChanges)
+        End Using
+    End Sub
+
+    <Fact> Public Sub TitleBesideTheCheckStaysInsideTheHeader()
+        Dim g = CheckGroup()
+        g.ForeColor = Color.Red
+        g.HeaderAlignment = HorizontalAlignment.Right
+        Using Host(g)
+            Dim b = Capture(g)
+            Assert.True(Shows(b, Color.Red, New Rectangle(100, 0, 96, g.HeaderHeight)))
+            Assert.False(Shows(b, Color.Red, New Rectangle(196, 0, 4, g.HeaderHeight)))
         End Using
     End Sub
 

@@ -96,6 +96,8 @@ Public Class FormBasicTests
             Mouse(edge, WM_MOUSEMOVE, 1, 50)
             Mouse(edge, WM_LBUTTONUP, 1, 50)
             Assert.Equal(If(sizeable, 500, before), f.Width)
+            ' The designer writes the value only where it differs from the declared default.
+            Assert.Equal(sizeable, ComponentModel.TypeDescriptor.GetProperties(f)("Sizeable").ShouldSerializeValue(f))
         End Using
     End Sub
 End Class

@@ -90,8 +90,8 @@ Public Class Explorer
         Me.iList.Images.Add(My.Resources.Computer)
         Me.iList.Images.Add(My.Resources.Drive)
 
-        Me.iList.Images.Add(My.Resources.Hidden)
-        Me.iList.Images.Add(My.Resources.Normal)
+        Me.iList.Images.Add("Hidden.png", My.Resources.Hidden)
+        Me.iList.Images.Add("Normal.png", My.Resources.Normal)
         Me.iList.Images.Add(My.Resources.Removable)
 
         ' The tree is built at construction with the default Desktop root.
@@ -208,6 +208,8 @@ Public Class Explorer
             ' because it has no Tag.
             For Each param In Me.Nodes(0).Nodes
                 If param.Text <> "Computer" Then
+                    ' Emptied first, so a folder whose listing fails adds no children.
+                    x2 = New System.Collections.ObjectModel.ReadOnlyCollection(Of String)(New String() {})
                     x2 = My.Computer.FileSystem.GetDirectories(CType(param.Tag, String), FileIO.SearchOption.SearchTopLevelOnly)
                     For i = 0 To x2.Count - 1
 

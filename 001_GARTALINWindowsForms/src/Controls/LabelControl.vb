@@ -240,8 +240,10 @@ Namespace Controls
         ' The limits pinned by the last pass are lifted first, or they would hold the old size.
         Me.MinimumSize = New Size(0, 0)
         Me.MaximumSize = New Size(0, 0)
-        Me.Width = CInt(newGraphics.MeasureString(Me._Text, Me.Font).Width + 4)
-        Me.Height = CInt(newGraphics.MeasureString(Me._Text, Me.Font).Height + 4)
+        Dim textSize As SizeF = newGraphics.MeasureString(Me._Text, Me.Font)
+        If _TextDirection = Direction.Vertical Then textSize = New SizeF(textSize.Height, textSize.Width)
+        Me.Width = CInt(textSize.Width + 4)
+        Me.Height = CInt(textSize.Height + 4)
         Me.MaximumSize = Me.Size
         Me.MinimumSize = Me.Size
       Else
@@ -290,16 +292,17 @@ Namespace Controls
           ' Digits take the national form for the given language, and only in right-to-left mode.
           TextTypes.SetDigitSubstitution(3073, StringDigitSubstitute.National)
           ' Only MiddleCenter, BottomCenter and TopCenter set a position here and in the other
-          ' branch. Any other alignment leaves both values at 0.
+          ' branch. Any other alignment leaves both values at 0. Right-to-left text runs down the
+          ' screen from Y_Pixels.
           If Me._TextAlign = ContentAlignment.MiddleCenter Then
             X_Pixels = CSng((Me.Width / 2) - (newGraphics.MeasureString(Me._Text, Me.Font).Height / 2))
             Y_Pixels = CSng((Me.Height / 2) - (newGraphics.MeasureString(Me._Text, Me.Font).Width / 2))
           ElseIf Me._TextAlign = ContentAlignment.BottomCenter Then
-            X_Pixels = CSng((Me.Width) - (newGraphics.MeasureString(Me._Text, Me.Font).Height / 2))
-            Y_Pixels = CSng((Me.Height) + ((newGraphics.MeasureString(Me._Text, Me.Font).Width) / 100))
+            X_Pixels = CSng((Me.Width / 2) - (newGraphics.MeasureString(Me._Text, Me.Font).Height / 2))
+            Y_Pixels = CSng((Me.Height) - (newGraphics.MeasureString(Me._Text, Me.Font).Width) - ((newGraphics.MeasureString(Me._Text, Me.Font).Width) / 100))
           ElseIf Me._TextAlign = ContentAlignment.TopCenter Then
-            X_Pixels = CSng((Me.Width) - (newGraphics.MeasureString(Me._Text, Me.Font).Height / 2))
-            Y_Pixels = CSng((newGraphics.MeasureString(Me._Text, Me.Font).Width))
+            X_Pixels = CSng((Me.Width / 2) - (newGraphics.MeasureString(Me._Text, Me.Font).Height / 2))
+            Y_Pixels = 0
           End If
         Else
           If Me._TextAlign = ContentAlignment.MiddleCenter Then
@@ -402,6 +405,7 @@ Namespace Controls
       End If
 #End Region
 
+      newGraphics.Dispose()
     End Sub
 
     ''' <summary>
