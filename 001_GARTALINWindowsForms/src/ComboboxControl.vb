@@ -36,13 +36,13 @@ Public Class ComboboxControl
         ' &HF is WM_PAINT: the border is drawn over the native paint while ShowBorder is on.
         If m.Msg = &HF AndAlso _ShowBorder Then
             Using g As Graphics = CreateGraphics()
-                FromHdcHdc(New PaintEventArgs(g, ClientRectangle))
+                DrawBorder(New PaintEventArgs(g, ClientRectangle))
             End Using
         End If
     End Sub
 
     <System.Security.Permissions.SecurityPermission(System.Security.Permissions.SecurityAction.LinkDemand, Flags:=System.Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
-    Private Sub FromHdcHdc(ByVal e As PaintEventArgs)
+    Private Sub DrawBorder(ByVal e As PaintEventArgs)
         Dim nativeHdc As IntPtr
         nativeHdc = e.Graphics.GetHdc()
         Dim g As Graphics = Graphics.FromHdc(nativeHdc)

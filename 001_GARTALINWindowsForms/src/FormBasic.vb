@@ -323,7 +323,7 @@ Public Class FormBasic
     ''' <summary>
     ''' Reruns the button layout and moves the icon to the side where the title starts.
     ''' </summary>
-    Private Sub LauaouChanged() Handles Me.RightToLeftChanged
+    Private Sub FormBasic_RightToLeftChanged() Handles Me.RightToLeftChanged
         OnControlVisiblityChanged()
 
         If Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes Then
