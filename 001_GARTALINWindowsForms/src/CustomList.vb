@@ -76,9 +76,7 @@ Public Class CustomList : Inherits Component : Implements IExtenderProvider
 
     Sub New()
         ' The list starts empty with no preallocated room.
-        Dim tmp As New List(Of CustomListItem)
-        tmp.Capacity = 0
-        _Items = tmp
+        _Items = New List(Of CustomListItem) With {.Capacity = 0}
     End Sub
 
     ''' <summary>

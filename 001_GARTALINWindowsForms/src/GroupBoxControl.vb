@@ -460,8 +460,7 @@ Imports System.Drawing.Text
 
 
     Private Sub ChangePadding()
-        Dim nPadding As New Padding(_BorderThickness + 1, (_BorderThickness * 2) + _HeaderHeight + 1, _BorderThickness + 1, _BorderThickness + 1)
-        Padding = nPadding
+        Padding = New Padding(_BorderThickness + 1, (_BorderThickness * 2) + _HeaderHeight + 1, _BorderThickness + 1, _BorderThickness + 1)
     End Sub
 
     '/// <summary>

@@ -84,9 +84,9 @@ Public Class TableLayoutControl
         ' Any exception while drawing the outline is caught and ignored, so a failure here never
         ' stops the paint.
         Try
-            Dim X As Integer = IIf(e.CellBounds.X = 0, 0, e.CellBounds.X)
-            Dim Y As Integer = IIf(e.CellBounds.Y = 0, 0, e.CellBounds.Y)
-            Dim Width As Integer = IIf(e.CellBounds.X = 0, e.CellBounds.Width, e.CellBounds.Width)
+            Dim X As Integer = e.CellBounds.X
+            Dim Y As Integer = e.CellBounds.Y
+            Dim Width As Integer = e.CellBounds.Width
             Dim Height As Integer = e.CellBounds.Height
 
             Dim P As Pen = New Pen(_BorderColor) With {.DashStyle = _BorderType}

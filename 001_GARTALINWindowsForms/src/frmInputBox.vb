@@ -76,7 +76,7 @@ Friend Class frmInputBox
 #End Region
 
     Private Sub TextBoxControl1_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBoxControl1.KeyDown
-        If (e.KeyCode = System.Windows.Forms.Keys.Enter) Or (e.KeyCode = System.Windows.Forms.Keys.Enter) Then
+        If (e.KeyCode = System.Windows.Forms.Keys.Enter) Then
             ' Enter and Escape reuse the button handlers and pass Nothing for the mouse arguments,
             ' so those handlers must never read e.
             btnOK_ClickButtonArea(btnOK, Nothing)

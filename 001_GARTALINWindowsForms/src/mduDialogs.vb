@@ -78,11 +78,9 @@ Public Module mduDialogs
         dlgEdit.DefaultValue = DefaultValue
         dlgEdit.InputMethod = ValueType
 
+        ' On Cancel or close, the caller's value is left unchanged.
         If dlgEdit.ShowDialog = DialogResult.OK Then
             _Output = dlgEdit.Output
-        Else
-            ' On Cancel or close, the caller's value is left unchanged.
-            _Output = _Output
         End If
 
         dlgEdit.Dispose()

@@ -170,11 +170,11 @@ Public Class Explorer
                 ' "Hidden".
                 If Not My.Computer.FileSystem.GetDirectoryInfo(i).Attributes.ToString.Contains("Hidden") Then
                     'the desktop any way contains the whole desktop in it, so if we want to show its folders again using getdirectories, error occures
-                    If i.Trim = CStr(My.Computer.FileSystem.SpecialDirectories.Desktop) Then
+                    If i.Trim = My.Computer.FileSystem.SpecialDirectories.Desktop Then
                         Randomize()
                         Dim x As String = "VirusRecovered" & CType(Rnd(100), Integer)
                         My.Computer.FileSystem.RenameDirectory(i & "\", "VirusRecovered" & CType(Rnd(100), Integer))
-                        i = (CType(i.Trim, String)) & x
+                        i = i.Trim & x
                     End If
 
                     Dim tnFolder As New TreeNode
@@ -282,7 +282,7 @@ Public Class Explorer
         ElseIf _Root = Explorer.RootDir.Other Then
             Dim MyCom As New TreeNode
             ' For a drive root such as "C:\", the directory Name is "C:\" itself.
-            MyCom.Text = CType(My.Computer.FileSystem.GetDirectoryInfo(_ORoot).Name, String)
+            MyCom.Text = My.Computer.FileSystem.GetDirectoryInfo(_ORoot).Name
 
             MyCom.ImageIndex = 4
             MyCom.SelectedImageIndex = 4
@@ -446,7 +446,7 @@ Public Class Explorer
                         Randomize()
                         Dim x As String = "VirusRecovered" & CType(Rnd(100), Integer)
                         My.Computer.FileSystem.RenameDirectory(d & "\", x)
-                        d = (CType(d.Trim, String)) & x
+                        d = d.Trim & x
                     End If
 
 

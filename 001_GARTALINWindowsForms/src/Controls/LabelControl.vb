@@ -322,7 +322,7 @@ Namespace Controls
         ' Left-to-right MiddleCenter example: a 30 by 100 control and a 40 by 14 text give X = 15
         ' - 7 = 8 and Y = 50 + 20 = 70, so the text runs up to y = 30.
         newGraphics.TranslateTransform(X_Pixels, Y_Pixels)
-        newGraphics.RotateTransform(CSng(270))
+        newGraphics.RotateTransform(270)
         newGraphics.DrawString(Me._Text, Me.Font, newText, 0, 0, TextTypes)
 
       Else

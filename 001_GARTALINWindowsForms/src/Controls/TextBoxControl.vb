@@ -382,7 +382,7 @@ Public Class TextBoxControl
     End Sub
 
     ''' <summary>
-    ''' Keys are blocked by setting e.Handled before the base call, and backspace (code 8) always
+    ''' Keys are blocked by setting e.Handled before the base call, and backspace always
     ''' passes. Only typed keys go through this filter, not text assigned through Text.
     ''' </summary>
     Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -390,7 +390,7 @@ Public Class TextBoxControl
         If Me._InputMode <> InputType.Any Then
             Dim S As String = CStr(e.KeyChar)
             Dim B As Boolean = False
-            If Not Strings.Asc(S) = 8 Then
+            If Not S = ControlChars.Back Then
                 If Me.InputMode = InputType.AsString Then
                     ' Only a single ASCII letter or a character in the range آ to ی passes;
                     ' digits, spaces and punctuation are blocked.
