@@ -4,8 +4,6 @@ using System.Globalization;
 using System.Resources;
 using System.Runtime.CompilerServices;
 
-using ResourceNames = pC7Cj4RPR649FqiZUw.ttKYNotLnmAxwewgRe;
-
 namespace Resources
 {
 	/// <summary>
@@ -44,7 +42,7 @@ namespace Resources
 					// The base name comes from ResourceNames and must match the embedded resource
 					// name in this assembly. If it does not, the constructor still succeeds, but
 					// the first GetObject throws MissingManifestResourceException.
-					ResourceManager resourceManager = new ResourceManager(ResourceNames.awR6cZaanV(0), typeof(ImageResources).Assembly);
+					ResourceManager resourceManager = new ResourceManager(ResourceNames.Get(0), typeof(ImageResources).Assembly);
 					resourceMan = resourceManager;
 				}
 				return resourceMan;
@@ -74,7 +72,7 @@ namespace Resources
 			{
 				// GetObject returns null when the name is not in the culture chain. The cast then
 				// yields null rather than throwing, so callers must handle a null icon.
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(50), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(50), ImageResources.resourceCulture));
 				return (System.Drawing.Icon)@object;
 			}
 		}
@@ -85,7 +83,7 @@ namespace Resources
 			{
 				// This is the pattern for every property below. A missing entry gives null, and an
 				// entry of a different type throws InvalidCastException at the cast.
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(66), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(66), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -94,7 +92,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(132), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(132), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -103,7 +101,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(172), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(172), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -112,7 +110,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(186), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(186), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -121,7 +119,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(206), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(206), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -130,7 +128,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(228), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(228), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -139,7 +137,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(246), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(246), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -148,7 +146,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(274), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(274), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -157,7 +155,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(308), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(308), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -166,7 +164,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(336), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(336), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -175,7 +173,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(380), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(380), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -184,7 +182,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(394), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(394), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -193,7 +191,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(442), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(442), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -202,7 +200,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(484), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(484), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -211,7 +209,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(522), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(522), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -220,7 +218,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(540), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(540), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -229,7 +227,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(564), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(564), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -242,7 +240,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(580), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(580), ImageResources.resourceCulture));
 				return (System.Drawing.Icon)@object;
 			}
 		}
@@ -251,7 +249,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(592), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(592), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -264,7 +262,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(604), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(604), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -273,7 +271,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(618), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(618), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -282,7 +280,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(654), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(654), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -295,7 +293,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(670), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(670), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -304,7 +302,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(700), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(700), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -313,7 +311,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(730), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(730), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -322,7 +320,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(746), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(746), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -331,7 +329,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(796), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(796), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -340,7 +338,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(818), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(818), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -349,7 +347,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(832), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(832), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
@@ -358,7 +356,7 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.awR6cZaanV(858), ImageResources.resourceCulture));
+				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(858), ImageResources.resourceCulture));
 				return (System.Drawing.Bitmap)@object;
 			}
 		}
