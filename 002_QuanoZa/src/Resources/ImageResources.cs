@@ -2,7 +2,6 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.Globalization;
 using System.Resources;
-using System.Runtime.CompilerServices;
 
 namespace Resources
 {
@@ -72,8 +71,8 @@ namespace Resources
 			{
 				// GetObject returns null when the name is not in the culture chain. The cast then
 				// yields null rather than throwing, so callers must handle a null icon.
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(50), ImageResources.resourceCulture));
-				return (System.Drawing.Icon)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(50), resourceCulture);
+				return (System.Drawing.Icon)obj;
 			}
 		}
 
@@ -83,8 +82,8 @@ namespace Resources
 			{
 				// This is the pattern for every property below. A missing entry gives null, and an
 				// entry of a different type throws InvalidCastException at the cast.
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(66), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(66), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -92,8 +91,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(132), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(132), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -101,8 +100,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(172), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(172), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -110,8 +109,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(186), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(186), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -119,8 +118,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(206), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(206), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -128,8 +127,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(228), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(228), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -137,8 +136,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(246), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(246), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -146,8 +145,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(274), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(274), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -155,8 +154,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(308), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(308), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -164,8 +163,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(336), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(336), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -173,8 +172,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(380), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(380), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -182,8 +181,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(394), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(394), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -191,8 +190,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(442), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(442), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -200,8 +199,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(484), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(484), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -209,8 +208,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(522), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(522), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -218,8 +217,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(540), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(540), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -227,8 +226,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(564), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(564), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -240,8 +239,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(580), ImageResources.resourceCulture));
-				return (System.Drawing.Icon)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(580), resourceCulture);
+				return (System.Drawing.Icon)obj;
 			}
 		}
 
@@ -249,8 +248,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(592), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(592), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -262,8 +261,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(604), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(604), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -271,8 +270,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(618), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(618), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -280,8 +279,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(654), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(654), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -293,8 +292,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(670), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(670), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -302,8 +301,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(700), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(700), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -311,8 +310,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(730), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(730), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -320,8 +319,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(746), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(746), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -329,8 +328,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(796), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(796), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -338,8 +337,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(818), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(818), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -347,8 +346,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(832), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(832), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 
@@ -356,8 +355,8 @@ namespace Resources
 		{
 			get
 			{
-				object @object = RuntimeHelpers.GetObjectValue(ImageResources.Manager.GetObject(ResourceNames.Get(858), ImageResources.resourceCulture));
-				return (System.Drawing.Bitmap)@object;
+				object obj = Manager.GetObject(ResourceNames.Get(858), resourceCulture);
+				return (System.Drawing.Bitmap)obj;
 			}
 		}
 	}
